@@ -3,6 +3,7 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         jg.Items.Clear()
         b = 0
+        sl.Text = Nothing
         If gs.Text = "" Then
             MessageBox.Show("请输入要搜索文件的格式！例如‘JPG’搜索所有各式请输入‘ * ’", "提示")
             Exit Sub
@@ -13,13 +14,14 @@ Public Class Form1
         End If
         Try
             ' A format of "jpg" gives "*.jpg", searched in every subfolder. Any exception ends the
-            ' search and keeps the files listed so far.
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(ml.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*." & gs.Text)
+            ' search, keeps the files listed so far and is shown.
+            For Each foundFile As String In IO.Directory.EnumerateFiles(ml.Text, "*." & gs.Text, IO.SearchOption.AllDirectories)
                 jg.Items.Add(foundFile)
                 b = b + 1
                 sl.Text = "搜索到" & b & "个." & gs.Text & "文件"
             Next
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "提示")
         End Try
     End Sub
 
@@ -35,7 +37,10 @@ Public Class Form1
         ' stays valid for the whole loop.
         i = jg.Items.Count
         For s As Integer = 0 To i - 1
-            My.Computer.FileSystem.DeleteFile(jg.Items(s), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+            Try
+                My.Computer.FileSystem.DeleteFile(jg.Items(s), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+            Catch
+            End Try
             ' Progress and the final reset happen only once the file is confirmed gone.
             If Not My.Computer.FileSystem.FileExists(jg.Items(s)) Then
                 Label1.Text = s + 1 & "/" & i
@@ -62,7 +67,10 @@ Public Class Form1
         i = jg.Items.Count
         Try
             For s As Integer = 0 To i - 1
-                My.Computer.FileSystem.DeleteFile(jg.Items(s), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                Try
+                    My.Computer.FileSystem.DeleteFile(jg.Items(s), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                Catch
+                End Try
                 If Not My.Computer.FileSystem.FileExists(jg.Items(s)) Then
                     Label1.Text = s + 1 & "/" & i
                     jd.Value = Int((s + 1) / i * 100)

@@ -56,23 +56,21 @@ Public Class Form1Tests
         Using f = Searched(folder, "jpg")
             Assert.Equal({IO.Path.Combine(folder, "a.jpg"), IO.Path.Combine(folder, "sub", "b.jpg")}, f.jg.Items.Cast(Of String).OrderBy(Function(x) x))
             Assert.Equal("搜索到2个.jpg文件", f.sl.Text)
+            f.gs.Text = "gif"
+            f.Button1.PerformClick()
+            Assert.Equal("", f.sl.Text)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub SearchWithoutFormatPromptsAndListsNothing()
+    <Theory>
+    <InlineData("", "")>
+    <InlineData("jpg", "missing")>
+    Public Sub SearchWithoutFormatOrOfAMissingFolderPromptsAndListsNothing(format As String, subfolder As String)
         Using f As New Form1
             f.Show()
-            f.ml.Text = NewFolder()
-            f.gs.Text = ""
+            f.ml.Text = IO.Path.Combine(NewFolder(), subfolder)
+            f.gs.Text = format
             Assert.Equal({"提示"}, ClickAnsweringOK(f.Button1).Distinct())
-            Assert.Empty(f.jg.Items)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub SearchOfAMissingFolderListsNothing()
-        Using f = Searched(IO.Path.Combine(NewFolder(), "missing"), "jpg")
             Assert.Empty(f.jg.Items)
         End Using
     End Sub
@@ -88,10 +86,13 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub DeleteForGoodRemovesListedFilesOnly()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub DeleteForGoodRemovesListedFilesOnly(firstRemovedAfterSearch As Boolean)
         Dim folder = NewFolder()
         Using f = Searched(folder, "jpg")
+            If firstRemovedAfterSearch Then IO.File.Delete(f.jg.Items(0))
             Assert.Contains("提示", ClickAnsweringOK(f.Button3))
             Assert.Equal({"c.png"}, IO.Directory.GetFiles(folder, "*", IO.SearchOption.AllDirectories).Select(AddressOf IO.Path.GetFileName))
             Assert.Empty(f.jg.Items)
